@@ -565,4 +565,79 @@ Partial Public Class Form2
         End If
     End Sub
 
+    Private Sub UlozitJako()
+        SaveFileDialog1.FileName = NazevSouboru
+        SaveFileDialog1.Filter = "Soubor DBMX|*.dbmx"
+        SaveFileDialog1.DefaultExt = "dbmx"
+        If SaveFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
+            CestaKSouboru = SaveFileDialog1.FileName
+            UlozeniXML()
+            NazevSouboru = Path.GetFileNameWithoutExtension(CestaKSouboru)
+            Form1.Text = NazevSouboru & " - DBMaker"
+            UložitToolStripMenuItem1.Enabled = True
+        End If
+    End Sub
+
+    Private Sub UložitJakoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles UložitJakoToolStripMenuItem.Click
+        UlozitJako()
+    End Sub
+
+    Private Sub HideOknoToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles HideOknoToolStripMenuItem1.Click
+        Me.Visible = False
+    End Sub
+
+    Private Sub NastaveníToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles NastaveníToolStripMenuItem.Click
+        Vykresleni()
+    End Sub
+
+    Private Sub Button11_Click(sender As Object, e As EventArgs) Handles Button11.Click, Button13.Click
+        NadpisDokumentu = TextBox5.Text
+        DoplnkovyText = TextBox6.Text
+        Zmeneno = True
+        Vykresleni()
+    End Sub
+
+    Private Sub TextBox5_Click(sender As Object, e As EventArgs) Handles TextBox5.Click, TextBox6.Click, NumericUpDown7.Click
+        Zmeneno = True
+        If CheckBox2.Checked Then
+            Timer1.Enabled = True
+        End If
+    End Sub
+
+    Private Sub NumericUpDown7_ValueChanged(sender As Object, e As EventArgs) Handles NumericUpDown7.ValueChanged
+        SirkaModulu = NumericUpDown7.Value
+        Zmeneno = True
+    End Sub
+
+    Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click, Button5.Click
+        Dim FontLib As New FontDialog
+        FontLib.Font = If(sender Is Button4, FontNadpisu, FontDoplnkovyText)
+        FontLib.ShowEffects = False
+        If FontLib.ShowDialog = Windows.Forms.DialogResult.OK Then
+            If sender Is Button4 Then FontNadpisu = FontLib.Font Else FontDoplnkovyText = FontLib.Font
+            Zmeneno = True
+            Vykresleni()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Asks the address in My.Settings.AdresaAktualizace for the newest version number until a
+    ''' check has answered; the About window shows textAktualizace.
+    ''' </summary>
+    Private Sub Aktualizace()
+        If aktualizaceProbehla Then Exit Sub
+        Try
+            Dim NovaVerze As New Version(New Net.WebClient().DownloadString(My.Settings.AdresaAktualizace).Trim)
+            If NovaVerze > My.Application.Info.Version Then
+                textAktualizace = "Je k dispozici nová verze programu: " & NovaVerze.ToString
+                JeKDispoziciNovaVerzeProgramuToolStripMenuItem.Visible = True
+            Else
+                textAktualizace = "Používáte nejnovější verzi programu."
+            End If
+            aktualizaceProbehla = True
+        Catch ex As Exception
+            textAktualizace = "Nepodařilo se zjistit, zda je k dispozici nová verze programu."
+        End Try
+    End Sub
+
 End Class

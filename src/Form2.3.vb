@@ -221,7 +221,7 @@ ByVal vFont As Font, ByVal vMaxWidth As Integer) As String()
         Else
             ' Graphics are looked up as lower-case PNG names in the imgs folder next to the
             ' program. A missing file shows no preview.
-            Dim NazevGrafiky As String = My.Application.Info.DirectoryPath & "\imgs\" & GrafikaModulu.ToLower & ".png"
+            Dim NazevGrafiky As String = System.IO.Path.Combine(My.Application.Info.DirectoryPath, "imgs", GrafikaModulu.ToLower & ".png")
             If System.IO.File.Exists(NazevGrafiky) Then
                 PictureBox1.Image = Drawing.Bitmap.FromFile(NazevGrafiky)
                 PictureBox1.Visible = True
@@ -575,5 +575,196 @@ ByVal vFont As Font, ByVal vMaxWidth As Integer) As String()
     Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox1.SelectedIndexChanged
         ' The combo box holds a percentage. For example, "80" gives an opacity of 0.8.
         Me.Opacity = CType(ComboBox1.Text, Single) / 100
+    End Sub
+    ''' <summary>
+    ''' Pixels per millimetre of the drawn board: a one-pole module of 17.5 mm is 87.5 px wide,
+    ''' enough for a two-digit number in the 32 pt module font.
+    ''' </summary>
+    Const MeritkoKresleni As Single = 5
+
+    Public Sub Vykresleni()
+        Const Okraj As Integer = 20
+        Dim Krok As Single = (VyskaModulu + Mezera) * MeritkoKresleni
+        Dim Sirka As Integer = Math.Max(400, TextRenderer.MeasureText(NadpisDokumentu, FontNadpisu).Width)
+        Dim Pristroju As Integer = 0
+        For i = 1 To PocetRad
+            Dim Polu As Single = PoluVRade(i)
+            If CheckBox4.Checked Then Polu = Math.Max(Polu, NumericUpDown6.Value)
+            Sirka = Math.Max(Sirka, Polu * SirkaModulu * MeritkoKresleni)
+            Pristroju += PocetPristroju(i)
+        Next
+
+        ' The extra text keeps its own line breaks and wraps each paragraph to the board's width.
+        Dim Radky As New List(Of String)
+        For Each Odstavec In DoplnkovyText.Split(vbLf)
+            Radky.AddRange(WordWrap(Odstavec, FontDoplnkovyText, Sirka))
+        Next
+        Dim VyskaNadpisu As Integer = TextRenderer.MeasureText(NadpisDokumentu, FontNadpisu).Height
+        Dim VyskaRadku As Integer = FontDoplnkovyText.Height
+        Dim Zacatek As Integer = Okraj + VyskaNadpisu + Radky.Count * VyskaRadku + Okraj
+
+        Form1.PictureBox1.Width = Sirka + 2 * Okraj
+        Form1.PictureBox1.Height = Zacatek + PocetRad * Krok + Okraj
+        Form1.InicializaceTabule()
+        Dim g As Graphics = Form1.grp
+        Dim Stred As New StringFormat With {.Alignment = StringAlignment.Center}
+
+        g.DrawString(NadpisDokumentu, FontNadpisu, Brushes.Black, Okraj, Okraj)
+        For k = 0 To Radky.Count - 1
+            g.DrawString(Radky(k), FontDoplnkovyText, Brushes.Black, Okraj, Okraj + VyskaNadpisu + k * VyskaRadku)
+        Next
+
+        For i = 1 To PocetRad
+            Dim x As Single = Okraj
+            Dim y As Single = Zacatek + (i - 1) * Krok
+            If CheckBox4.Checked Then
+                For k = 0 To Math.Max(PoluVRade(i), NumericUpDown6.Value)
+                    g.DrawLine(Pens.LightGray, x + k * SirkaModulu * MeritkoKresleni, y, x + k * SirkaModulu * MeritkoKresleni, y + VyskaModulu * MeritkoKresleni)
+                Next
+            End If
+            For j = 1 To PocetPristroju(i)
+                Dim Box As New RectangleF(x, y, Val(Replace(Pristroje(i, j, 2), ",", ".")) * SirkaModulu * MeritkoKresleni, VyskaModulu * MeritkoKresleni)
+                Dim Obrazek As String = IO.Path.Combine(My.Application.Info.DirectoryPath, "imgs", LCase(Pristroje(i, j, 6)) & ".png")
+                If CheckBox1.Checked And IO.File.Exists(Obrazek) Then
+                    Using Img As Image = Image.FromFile(Obrazek)
+                        g.DrawImage(Img, Box)
+                    End Using
+                End If
+                g.DrawRectangle(Pens.Black, Box.X, Box.Y, Box.Width, Box.Height)
+                g.DrawString(Pristroje(i, j, 1), FontDoModulu, Brushes.Black, Box, Stred)
+                Dim Popis() As String = WordWrap(Pristroje(i, j, 5), FontDoplnkovyText, Box.Width)
+                For k = 0 To Popis.Length - 1
+                    g.DrawString(Popis(k), FontDoplnkovyText, Brushes.Black, x, Box.Bottom + k * VyskaRadku)
+                Next
+                x += Box.Width
+            Next
+        Next
+
+        ' The displayed copy keeps the zoom it had.
+        Dim Zoom As Single = Form1.Zvetseni
+        Form1.PictureBox5.Image = Form1.TBitmap
+        Form1.PictureBox5.Width = Form1.PictureBox1.Width * Zoom
+        Form1.PictureBox5.Height = Form1.PictureBox1.Height * Zoom
+        Form1.VypocetVelikosti()
+        ToolStripMenuItem3.Enabled = Pristroju > 0
+    End Sub
+
+    Private Function PoluVRade(Rada As Integer) As Single
+        Dim Polu As Single = 0
+        For j = 1 To PocetPristroju(Rada)
+            Polu += Val(Replace(Pristroje(Rada, j, 2), ",", "."))
+        Next
+        Return Polu
+    End Function
+
+    Private Sub VypocetHmotnosti()
+        celkovaHmotnost = 0
+        For i = 1 To PocetRad
+            For j = 1 To PocetPristroju(i)
+                celkovaHmotnost += Val(Pristroje(i, j, 7))
+            Next
+        Next
+        Label16.Text = "Celková hmotnost: " & celkovaHmotnost & " g"
+    End Sub
+
+    ''' <summary>
+    ''' Shows the row that NumericUpDown4 picks, one item a device, fields 1 to 7 as columns.
+    ''' </summary>
+    Private Sub VyplněniLV()
+        Dim Rada As Integer = NumericUpDown4.Value
+        ListView1.Items.Clear()
+        For j = 1 To PocetPristroju(Rada)
+            Dim Hodnoty(6) As String
+            For k = 0 To 6
+                Hodnoty(k) = Pristroje(Rada, j, k + 1)
+            Next
+            ListView1.Items.Add(New ListViewItem(Hodnoty))
+        Next
+        pocetPoluVRade = PoluVRade(Rada)
+        VypocetHmotnosti()
+    End Sub
+
+    ''' <summary>
+    ''' Stores ListView1's items back into the row that NumericUpDown4 picks.
+    ''' </summary>
+    Private Sub UlozitDoPameti()
+        Dim Rada As Integer = NumericUpDown4.Value
+        PocetPristroju(Rada) = ListView1.Items.Count
+        For j = 1 To ListView1.Items.Count
+            For k = 1 To 7
+                Pristroje(Rada, j, k) = ListView1.Items(j - 1).SubItems(k - 1).Text
+            Next
+        Next
+        pocetPoluVRade = PoluVRade(Rada)
+        VypocetHmotnosti()
+        Zmeneno = True
+    End Sub
+
+    Private Sub NumericUpDown1_ValueChanged(sender As Object, e As EventArgs) Handles NumericUpDown1.ValueChanged
+        PocetRad = NumericUpDown1.Value
+        NumericUpDown4.Maximum = PocetRad
+        VypocetHmotnosti()
+        Zmeneno = True
+        If CheckBox2.Checked Then
+            Timer1.Enabled = True
+        End If
+    End Sub
+
+    Private Sub NumericUpDown4_ValueChanged(sender As Object, e As EventArgs) Handles NumericUpDown4.ValueChanged
+        VyplněniLV()
+    End Sub
+
+    Private Sub ListView1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ListView1.SelectedIndexChanged
+        Dim Vybrano As Boolean = ListView1.SelectedItems.Count > 0
+        If Vybrano Then
+            Dim Polozka As ListViewItem = ListView1.SelectedItems(0)
+            NumericUpDown2.Value = Val(Polozka.SubItems(0).Text)
+            ComboBox3.Text = Polozka.SubItems(2).Text
+            NajdutiModulu()
+            NumericUpDown3.Value = Val(Replace(Polozka.SubItems(1).Text, ",", "."))
+            ComboBox2.Text = Polozka.SubItems(3).Text
+            TextBox3.Text = Polozka.SubItems(4).Text
+            GrafikaModulu = Polozka.SubItems(5).Text
+            Label8.Text = If(GrafikaModulu = "", "Grafika: N/A", "Grafika: " & GrafikaModulu.ToLower & ".png")
+            NumericUpDown9.Value = Val(Polozka.SubItems(6).Text)
+        End If
+        Button2.Enabled = Vybrano
+        Button3.Enabled = Vybrano
+        Button10.Enabled = Vybrano
+        Button12.Enabled = Vybrano
+    End Sub
+
+    Private Function HodnotyVstupu() As String()
+        Return {NumericUpDown2.Value.ToString, NumericUpDown3.Value.ToString, ComboBox3.Text, ComboBox2.Text, TextBox3.Text, GrafikaModulu, NumericUpDown9.Value.ToString}
+    End Function
+
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        ListView1.Items.Add(New ListViewItem(HodnotyVstupu))
+        If NumericUpDown2.Value < NumericUpDown2.Maximum Then NumericUpDown2.Value += 1
+        UlozeniZmenyRady()
+    End Sub
+
+    Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
+        If ListView1.SelectedItems.Count > 0 Then
+            Dim Hodnoty() As String = HodnotyVstupu()
+            For k = 0 To 6
+                ListView1.SelectedItems(0).SubItems(k).Text = Hodnoty(k)
+            Next
+            UlozeniZmenyRady()
+        End If
+    End Sub
+
+    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
+        If ListView1.SelectedItems.Count > 0 Then
+            ListView1.SelectedItems(0).Remove()
+            UlozeniZmenyRady()
+        End If
+    End Sub
+
+    Private Sub UlozeniZmenyRady()
+        UlozitDoPameti()
+        If CheckBox2.Checked = True Then
+            Timer1.Enabled = True
+        End If
     End Sub
 End Class

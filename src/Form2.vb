@@ -130,7 +130,7 @@ Partial Public Class Form2
   ''' below is 18 pt bold.
   ''' </summary>
   Dim FontNadpisu As Font = New Font("Microsoft Sans Serif", 24, FontStyle.Bold)
-  Dim DoplnkovyText As String
+  Dim DoplnkovyText As String = ""
   Dim FontDoplnkovyText As Font = New Font("Microsoft Sans Serif", 14, FontStyle.Regular)
   Dim SirkaModulu As Single = 17.6
   Dim VyskaModulu As Integer = 45
