@@ -18,7 +18,7 @@ Partial Public Class Form2
                         UlozeniXML()
                         CestaKSouboru = ""
                         NazevSouboru = "Bez názvu"
-                        Form1.Text = NazevSouboru & "- DBMaker"
+                        Form1.Text = NazevSouboru & " - DBMaker"
                         NovySoubor()
                     Else
                         SaveFileDialog1.Filter = "Soubor DBMX|*.dbmx"
@@ -27,20 +27,20 @@ Partial Public Class Form2
                             UlozeniXML()
                             CestaKSouboru = ""
                             NazevSouboru = "Bez názvu"
-                            Form1.Text = NazevSouboru & "- DBMaker"
+                            Form1.Text = NazevSouboru & " - DBMaker"
                             NovySoubor()
                         End If
                     End If
                 Case MsgBoxResult.No
                     CestaKSouboru = ""
                     NazevSouboru = "Bez názvu"
-                    Form1.Text = NazevSouboru & "- DBMaker"
+                    Form1.Text = NazevSouboru & " - DBMaker"
                     NovySoubor()
             End Select
         Else
             CestaKSouboru = ""
             NazevSouboru = "Bez názvu"
-            Form1.Text = NazevSouboru & "- DBMaker"
+            Form1.Text = NazevSouboru & " - DBMaker"
             NovySoubor()
         End If
     End Sub

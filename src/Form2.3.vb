@@ -402,10 +402,10 @@ ByVal vFont As Font, ByVal vMaxWidth As Integer) As String()
         ' The top item cannot move up.
         If ListView1.SelectedItems.Count > 0 AndAlso ListView1.SelectedIndices(0) > 0 Then
             Polozka = CType(ListView1.SelectedItems(0).Clone, ListViewItem)
-            ' After inserting above, SelectedItems(0) is still the original, so the Remove call
-            ' deletes the original and not the clone.
+            ' After inserting above, the original stands two places below the clone, so the
+            ' RemoveAt call deletes the original and not the clone, wherever the selection went.
             ListView1.Items.Insert(ListView1.SelectedIndices(0) - 1, Polozka)
-            ListView1.SelectedItems(0).Remove()
+            ListView1.Items.RemoveAt(Polozka.Index + 2)
 
             Polozka.Selected = True
             UlozitDoPameti()
@@ -425,10 +425,10 @@ ByVal vFont As Font, ByVal vMaxWidth As Integer) As String()
 
 
             ' The index is +2 because the original still occupies its slot. For example, with the
-            ' item at 3, inserting at 5 puts the clone after item 4. Removing the original then
-            ' leaves the clone at 4.
+            ' item at 3, inserting at 5 puts the clone after item 4. Removing the original, two
+            ' places above the clone, then leaves the clone at 4.
             ListView1.Items.Insert(ListView1.SelectedIndices(0) + 2, Polozka)
-            ListView1.SelectedItems(0).Remove()
+            ListView1.Items.RemoveAt(Polozka.Index - 2)
 
             Polozka.Selected = True
             UlozitDoPameti()
