@@ -247,9 +247,10 @@ Public Class Form1
     Private Sub Form1_Resize(sender As Object, e As EventArgs) Handles Me.Resize
         If Form2.CheckBox6.Checked Then
             Dim myform As Form = DirectCast(sender, Form)
-            If myform.WindowState = FormWindowState.Minimized Then
+            If myform.WindowState = FormWindowState.Minimized And Form2.Visible Then
                 ' Whether the settings window was visible is remembered here, so restoring the
-                ' main window only shows it again if it was visible before.
+                ' main window only shows it again if it was visible before. Mono raises Resize
+                ' more than once while minimised: only the first, with it still visible, counts.
                 Me.SkrytOknoPriMinimalizaci = Form2.Visible
                 Form2.Visible = False
             End If
@@ -257,6 +258,7 @@ Public Class Form1
             If myform.WindowState = FormWindowState.Normal Or myform.WindowState = FormWindowState.Maximized Then
                 If Me.SkrytOknoPriMinimalizaci Then
                     Form2.Visible = True
+                    Me.SkrytOknoPriMinimalizaci = False
                 End If
                 Form2.Focus()
             End If

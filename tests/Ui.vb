@@ -14,6 +14,7 @@ Friend Module Ui
     Private ReadOnly Odpovedi As New Queue(Of Action(Of Form))
     Private ReadOnly Zodpovezene As New List(Of Form)
     Private Necekane As String
+    Private Otevreno As Date
     Public ReadOnly Slozka As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath, "dbmaker-testy")).FullName
 
     Function HlavniOkno() As Form1
@@ -78,17 +79,19 @@ Friend Module Ui
 
     Private Sub Odpovedet(sender As Object, e As EventArgs)
         For Each f As Form In Application.OpenForms
-            If f.Visible AndAlso f.Modal AndAlso Not Zodpovezene.Contains(f) Then
-                Zodpovezene.Add(f)
-                If Odpovedi.Count > 0 Then
+            If f.Visible AndAlso f.Modal Then
+                If Not Zodpovezene.Contains(f) AndAlso Odpovedi.Count > 0 Then
+                    Zodpovezene.Add(f)
                     Odpovedi.Dequeue()(f)
-                Else
+                ElseIf Not Zodpovezene.Contains(f) OrElse Odpovedi.Count = 0 And Now > Otevreno.AddSeconds(3) Then
+                    ' A window no answer was meant for, or one left open: close it and fail.
                     Necekane = f.Text & " " & Zprava(f)
                     f.Close()
                 End If
                 Exit Sub
             End If
         Next
+        Otevreno = Now
     End Sub
 
     ''' <summary>Lets timers and other messages run until Podminka holds, for at most 5 s.</summary>
