@@ -52,6 +52,11 @@ Partial Public Class Form2
             End If
 
             NahledTisk.Document = TiskDokument
+            ' Mono's preview has no action behind its print button, and its status dialog sends
+            ' nothing to the printer: print the document from that button directly.
+            For Each Prvek As Control In NahledTisk.Controls
+                If TypeOf Prvek Is ToolBar Then AddHandler CType(Prvek, ToolBar).ButtonClick, Sub(s, a) If a.Button.ToolTipText = "Print" Then TiskDokument.PrintController = New Printing.StandardPrintController : TiskDokument.Print()
+            Next
             ' The preview gets two thirds of Form1's size. For example, 1200×900 gives 800×600.
             NahledTisk.Width = Form1.Width / 1.5
             NahledTisk.Height = Form1.Height / 1.5
@@ -159,6 +164,8 @@ ByVal e As Printing.PrintPageEventArgs)
         My.Settings.VyskaModulu = VyskaModulu
         ' Opacity is stored as a percentage. For example, 0.85 is saved as 85.
         My.Settings.nepruhlednost = (Opacity * 100)
+        ' Konec may end the program with End, which skips saving the settings on exit.
+        My.Settings.Save()
     End Sub
 
     Private Sub ToolStripMenuItem2_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem2.Click
@@ -586,12 +593,10 @@ ByVal vFont As Font, ByVal vMaxWidth As Integer) As String()
         Const Okraj As Integer = 20
         Dim Krok As Single = (VyskaModulu + Mezera) * MeritkoKresleni
         Dim Sirka As Integer = Math.Max(400, TextRenderer.MeasureText(NadpisDokumentu, FontNadpisu).Width)
-        Dim Pristroju As Integer = 0
         For i = 1 To PocetRad
             Dim Polu As Single = PoluVRade(i)
             If CheckBox4.Checked Then Polu = Math.Max(Polu, NumericUpDown6.Value)
             Sirka = Math.Max(Sirka, Polu * SirkaModulu * MeritkoKresleni)
-            Pristroju += PocetPristroju(i)
         Next
 
         ' The extra text keeps its own line breaks and wraps each paragraph to the board's width.
@@ -646,7 +651,7 @@ ByVal vFont As Font, ByVal vMaxWidth As Integer) As String()
         Form1.PictureBox5.Width = Form1.PictureBox1.Width * Zoom
         Form1.PictureBox5.Height = Form1.PictureBox1.Height * Zoom
         Form1.VypocetVelikosti()
-        ToolStripMenuItem3.Enabled = Pristroju > 0
+        VypocetHmotnosti()
     End Sub
 
     Private Function PoluVRade(Rada As Integer) As Single
@@ -657,14 +662,20 @@ ByVal vFont As Font, ByVal vMaxWidth As Integer) As String()
         Return Polu
     End Function
 
+    ''' <summary>
+    ''' Sums the weights of the whole board; printing is enabled once the board holds a device.
+    ''' </summary>
     Private Sub VypocetHmotnosti()
+        Dim Pristroju As Integer = 0
         celkovaHmotnost = 0
         For i = 1 To PocetRad
+            Pristroju += PocetPristroju(i)
             For j = 1 To PocetPristroju(i)
                 celkovaHmotnost += Val(Pristroje(i, j, 7))
             Next
         Next
         Label16.Text = "Celková hmotnost: " & celkovaHmotnost & " g"
+        ToolStripMenuItem3.Enabled = Pristroju > 0
     End Sub
 
     ''' <summary>

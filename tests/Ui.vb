@@ -75,6 +75,7 @@ Friend Module Ui
         Loop
         Prvek.PerformClick()
         Odpovedi.Clear()
+        Zodpovezene.Clear()
     End Sub
 
     Private Sub Odpovedet(sender As Object, e As EventArgs)
