@@ -46,6 +46,7 @@ Friend Module Ui
                         ' The program, not the test host, is what started: its folder and no arguments.
                         Nastavit(My.MyProject.Application, "m_AssemblyInfo", New ApplicationServices.AssemblyInfo(GetType(Form1).Assembly), GetType(ApplicationServices.ApplicationBase))
                         Nastavit(My.MyProject.Application, "InternalCommandLine", New ReadOnlyCollection(Of String)(New List(Of String)), GetType(ApplicationServices.ConsoleApplicationBase))
+                        My.MySettings.Default.Reset()
                         HlavniOkno.Show()
                     End Sub)
         End If
