@@ -4,7 +4,7 @@ Public Class HlavniOknoTests
     <Fact>
     Sub StartUkazeObeOknaAKatalog()
         Spustit(Sub()
-            Assert.Equal("Bez názvu - DBMaker", HlavniOkno.Text)
+            Assert.Equal("Bez názvu - DBMaker", TitulekPoStartu)
             Assert.True(HlavniOkno.Visible And OknoNastaveni.Visible)
             Assert.NotNull(HlavniOkno.PictureBox7.Image)
             Assert.Equal(7, CType(Hodnota(OknoNastaveni, "Typ"), String()).Length)
@@ -100,6 +100,7 @@ Public Class HlavniOknoTests
     <Fact>
     Sub MinimalizaceSkryjeNastaveni()
         Spustit(Sub()
+            NovaDeska()
             OknoNastaveni.CheckBox6.Checked = True
             HlavniOkno.WindowState = FormWindowState.Minimized
             Assert.True(Pockat(Function() Not OknoNastaveni.Visible))

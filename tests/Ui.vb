@@ -15,6 +15,7 @@ Friend Module Ui
     Private ReadOnly Zodpovezene As New List(Of Form)
     Private Necekane As String
     Private Otevreno As Date
+    Public TitulekPoStartu As String
     Public ReadOnly Slozka As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath, "dbmaker-testy")).FullName
 
     Function HlavniOkno() As Form1
@@ -48,6 +49,7 @@ Friend Module Ui
                         Nastavit(My.MyProject.Application, "InternalCommandLine", New ReadOnlyCollection(Of String)(New List(Of String)), GetType(ApplicationServices.ConsoleApplicationBase))
                         My.MySettings.Default.Reset()
                         HlavniOkno.Show()
+                        TitulekPoStartu = HlavniOkno.Text
                     End Sub)
         End If
         Dim Chyba As Exception = Nothing
