@@ -68,6 +68,16 @@ Public Class HlavniOknoTests
                 Assert.Equal("Měřítko: 120%", .Label2.Text)
                 Vyvolat(.PictureBox4, "OnClick")
                 Assert.Equal("Měřítko: 100%", .Label2.Text)
+                ' Ctrl with the wheel, Ctrl held through the window manager.
+                .Activate()
+                Pockat(Function() Form.ActiveForm Is HlavniOkno())
+                Process.Start(New ProcessStartInfo("xdotool", "keydown ctrl") With {.UseShellExecute = False}).WaitForExit()
+                Assert.True(Pockat(Function() My.MyProject.Computer.Keyboard.CtrlKeyDown))
+                Vyvolat(.Panel1, "OnMouseWheel", New MouseEventArgs(MouseButtons.None, 0, 5, 5, 120))
+                Assert.Equal("Měřítko: 120%", .Label2.Text)
+                Vyvolat(.Panel1, "OnMouseWheel", New MouseEventArgs(MouseButtons.None, 0, 5, 5, -120))
+                Process.Start(New ProcessStartInfo("xdotool", "keyup ctrl") With {.UseShellExecute = False}).WaitForExit()
+                Assert.Equal("Měřítko: 100%", .Label2.Text)
                 Vyvolat(.PictureBox7, "OnClick")
                 Assert.Equal(Math.Round(.Panel1.Height * 0.98), .PictureBox5.Height, 1)
                 ' The zoom stays when the board is drawn again.
