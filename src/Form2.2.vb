@@ -307,7 +307,7 @@ Partial Public Class Form2
     ''' <summary>
     ''' Timer1 is started here only when real-time drawing is checked.
     ''' </summary>
-    Private Sub NumericUpDown5_Click(sender As Object, e As EventArgs) Handles NumericUpDown5.Click
+    Private Sub NumericUpDown5_Click(sender As Object, e As EventArgs) Handles NumericUpDown5.Click, TextBox5.Click, TextBox6.Click, NumericUpDown7.Click
         Zmeneno = True
         If CheckBox2.Checked = True Then
             Timer1.Enabled = True
@@ -595,13 +595,6 @@ Partial Public Class Form2
         DoplnkovyText = TextBox6.Text
         Zmeneno = True
         Vykresleni()
-    End Sub
-
-    Private Sub TextBox5_Click(sender As Object, e As EventArgs) Handles TextBox5.Click, TextBox6.Click, NumericUpDown7.Click
-        Zmeneno = True
-        If CheckBox2.Checked Then
-            Timer1.Enabled = True
-        End If
     End Sub
 
     Private Sub NumericUpDown7_ValueChanged(sender As Object, e As EventArgs) Handles NumericUpDown7.ValueChanged

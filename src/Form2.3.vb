@@ -592,7 +592,8 @@ ByVal vFont As Font, ByVal vMaxWidth As Integer) As String()
     Public Sub Vykresleni()
         Const Okraj As Integer = 20
         Dim Krok As Single = (VyskaModulu + Mezera) * MeritkoKresleni
-        Dim Sirka As Integer = Math.Max(400, TextRenderer.MeasureText(NadpisDokumentu, FontNadpisu).Width)
+        Dim Nadpis As Size = TextRenderer.MeasureText(NadpisDokumentu, FontNadpisu)
+        Dim Sirka As Integer = Math.Max(400, Nadpis.Width)
         For i = 1 To PocetRad
             Dim Polu As Single = PoluVRade(i)
             If CheckBox4.Checked Then Polu = Math.Max(Polu, NumericUpDown6.Value)
@@ -604,9 +605,8 @@ ByVal vFont As Font, ByVal vMaxWidth As Integer) As String()
         For Each Odstavec In DoplnkovyText.Split(vbLf)
             Radky.AddRange(WordWrap(Odstavec, FontDoplnkovyText, Sirka))
         Next
-        Dim VyskaNadpisu As Integer = TextRenderer.MeasureText(NadpisDokumentu, FontNadpisu).Height
         Dim VyskaRadku As Integer = FontDoplnkovyText.Height
-        Dim Zacatek As Integer = Okraj + VyskaNadpisu + Radky.Count * VyskaRadku + Okraj
+        Dim Zacatek As Integer = Okraj + Nadpis.Height + Radky.Count * VyskaRadku + Okraj
 
         Form1.PictureBox1.Width = Sirka + 2 * Okraj
         Form1.PictureBox1.Height = Zacatek + PocetRad * Krok + Okraj
@@ -616,7 +616,7 @@ ByVal vFont As Font, ByVal vMaxWidth As Integer) As String()
 
         g.DrawString(NadpisDokumentu, FontNadpisu, Brushes.Black, Okraj, Okraj)
         For k = 0 To Radky.Count - 1
-            g.DrawString(Radky(k), FontDoplnkovyText, Brushes.Black, Okraj, Okraj + VyskaNadpisu + k * VyskaRadku)
+            g.DrawString(Radky(k), FontDoplnkovyText, Brushes.Black, Okraj, Okraj + Nadpis.Height + k * VyskaRadku)
         Next
 
         For i = 1 To PocetRad
@@ -628,7 +628,7 @@ ByVal vFont As Font, ByVal vMaxWidth As Integer) As String()
                 Next
             End If
             For j = 1 To PocetPristroju(i)
-                Dim Box As New RectangleF(x, y, Val(Replace(Pristroje(i, j, 2), ",", ".")) * SirkaModulu * MeritkoKresleni, VyskaModulu * MeritkoKresleni)
+                Dim Box As New RectangleF(x, y, PocetPolu(Pristroje(i, j, 2)) * SirkaModulu * MeritkoKresleni, VyskaModulu * MeritkoKresleni)
                 Dim Obrazek As String = IO.Path.Combine(My.Application.Info.DirectoryPath, "imgs", LCase(Pristroje(i, j, 6)) & ".png")
                 If CheckBox1.Checked And IO.File.Exists(Obrazek) Then
                     Using Img As Image = Image.FromFile(Obrazek)
@@ -654,10 +654,17 @@ ByVal vFont As Font, ByVal vMaxWidth As Integer) As String()
         VypocetHmotnosti()
     End Sub
 
+    ''' <summary>
+    ''' Poles as stored in field 2, written with a decimal comma or point.
+    ''' </summary>
+    Private Function PocetPolu(Text As String) As Single
+        Return Val(Replace(Text, ",", "."))
+    End Function
+
     Private Function PoluVRade(Rada As Integer) As Single
         Dim Polu As Single = 0
         For j = 1 To PocetPristroju(Rada)
-            Polu += Val(Replace(Pristroje(Rada, j, 2), ",", "."))
+            Polu += PocetPolu(Pristroje(Rada, j, 2))
         Next
         Return Polu
     End Function
@@ -732,7 +739,7 @@ ByVal vFont As Font, ByVal vMaxWidth As Integer) As String()
             NumericUpDown2.Value = Val(Polozka.SubItems(0).Text)
             ComboBox3.Text = Polozka.SubItems(2).Text
             NajdutiModulu()
-            NumericUpDown3.Value = Val(Replace(Polozka.SubItems(1).Text, ",", "."))
+            NumericUpDown3.Value = PocetPolu(Polozka.SubItems(1).Text)
             ComboBox2.Text = Polozka.SubItems(3).Text
             TextBox3.Text = Polozka.SubItems(4).Text
             GrafikaModulu = Polozka.SubItems(5).Text
