@@ -212,7 +212,7 @@ Public Class Form1
         If ZmensovatPanel Then Panel2.Width = 8
     End Sub
 
-    Private Sub Panel1_MouseWheel(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles Panel1.MouseWheel
+    Private Sub Panel1_MouseWheel(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles Panel1.MouseWheel, Me.MouseWheel
         If My.Computer.Keyboard.CtrlKeyDown And PictureBox5.Width > 20 And PictureBox5.Height > 20 Then
             ' Scrolling is turned off so the wheel only zooms while Ctrl is held. Timer1 turns it
             ' back on once Ctrl is released.

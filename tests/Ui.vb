@@ -108,6 +108,11 @@ Friend Module Ui
         Return Podminka()
     End Function
 
+    ''' <summary>Gives the X server a user's mouse and keys.</summary>
+    Sub Xdotool(Argumenty As String)
+        Process.Start(New ProcessStartInfo("xdotool", Argumenty) With {.UseShellExecute = False}).WaitForExit()
+    End Sub
+
     ''' <summary>An answer that clicks the button captioned Popisek.</summary>
     Function Tlacitko(Popisek As String, Optional Pred As Action(Of Form) = Nothing) As Action(Of Form)
         Return Sub(f)
