@@ -339,6 +339,12 @@ Partial Public Class Form2
         CheckBox7.Checked = My.Settings.Vyhlazovani
         ComboBox1.Text = My.Settings.nepruhlednost
         NazevSouboru = "Bez názvu"
+        ' Mono raises Click only on the inner arrows and text box of a NumericUpDown: pass it on.
+        For Each Pole As NumericUpDown In {NumericUpDown5, NumericUpDown7, NumericUpDown8}
+            For Each Cast As Control In Pole.Controls
+                AddHandler Cast.Click, Sub(s, a) InvokeOnClick(Pole, a)
+            Next
+        Next
 
         ' Catalog loading runs in two passes. The first counts the lines with 2 to 4 semicolon
         ' fields to size the arrays, and the second fills them. Both passes must accept exactly

@@ -182,6 +182,18 @@ Public Class MenuTests
                 Obraz = HlavniOkno.PictureBox5.Image
                 Pridat("PL6-B16/1", "")
                 Assert.True(Pockat(Function() HlavniOkno.PictureBox5.Image IsNot Obraz))
+                ' A user's click on the arrows of the module sizes, up then down.
+                .TabControl1.SelectedTab = .TabPage2
+                .Activate()
+                Pockat(Function() Form.ActiveForm Is OknoNastaveni())
+                For Each Pole As NumericUpDown In {.NumericUpDown7, .NumericUpDown8, .NumericUpDown5}
+                    For Each Y In {Pole.Height \ 4, Pole.Height * 3 \ 4}
+                        Obraz = HlavniOkno.PictureBox5.Image
+                        Dim Sipka As Point = Pole.PointToScreen(New Point(Pole.Width - 12, Y))
+                        Xdotool("mousemove " & Sipka.X & " " & Sipka.Y & " click 1")
+                        Assert.True(Pockat(Function() HlavniOkno.PictureBox5.Image IsNot Obraz), Pole.Name)
+                    Next
+                Next
                 .CheckBox2.Checked = False
             End With
         End Sub)
