@@ -408,7 +408,8 @@ ByVal vFont As Font, ByVal vMaxWidth As Integer) As String()
         Dim Polozka As ListViewItem
         ' The top item cannot move up.
         If ListView1.SelectedItems.Count > 0 AndAlso ListView1.SelectedIndices(0) > 0 Then
-            Polozka = CType(ListView1.SelectedItems(0).Clone, ListViewItem)
+            Polozka = New ListViewItem(ListView1.SelectedItems(0).SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text).ToArray)
+            ' A new item from the texts, since Mono draws only the first column of a Clone.
             ' After inserting above, the original stands two places below the clone, so the
             ' RemoveAt call deletes the original and not the clone, wherever the selection went.
             ListView1.Items.Insert(ListView1.SelectedIndices(0) - 1, Polozka)
@@ -428,7 +429,7 @@ ByVal vFont As Font, ByVal vMaxWidth As Integer) As String()
         Dim Polozka As ListViewItem
         ' The last item cannot move down.
         If ListView1.SelectedItems.Count > 0 AndAlso ListView1.SelectedIndices(0) < ListView1.Items.Count - 1 Then
-            Polozka = CType(ListView1.SelectedItems(0).Clone, ListViewItem)
+            Polozka = New ListViewItem(ListView1.SelectedItems(0).SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text).ToArray)
 
 
             ' The index is +2 because the original still occupies its slot. For example, with the

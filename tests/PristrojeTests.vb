@@ -94,6 +94,8 @@ Public Class PristrojeTests
                 Assert.Equal("B2", .ListView1.Items(1).SubItems(4).Text)
                 Klik(.Button10)
                 Assert.Equal({"B2", "A", "C"}, .ListView1.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(4).Text))
+                ' The moved row is drawn with all its columns, in its own place.
+                Assert.Equal(.ListView1.Items(0).Bounds.Y, .ListView1.Items(0).SubItems(4).Bounds.Y)
                 Klik(.Button10)
                 .ListView1.Items(0).Selected = True
                 Klik(.Button12)
