@@ -114,7 +114,7 @@ Public Class HlavniOknoTests
             HlavniOkno.WindowState = FormWindowState.Minimized
             Assert.True(Pockat(Function() Not OknoNastaveni.Visible))
             ' The window manager restores the window, as a click on it does.
-            Process.Start(New ProcessStartInfo("xdotool", "search --name ""^Bez n"" windowactivate") With {.UseShellExecute = False})
+            Xdotool("search --name ""^Bez n"" windowactivate")
             Assert.True(Pockat(Function() OknoNastaveni.Visible))
             OknoNastaveni.CheckBox6.Checked = False
         End Sub)
