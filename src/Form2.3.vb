@@ -199,9 +199,10 @@ ByVal vFont As Font, ByVal vMaxWidth As Integer) As String()
             Return vLines.ToArray
         End If
 
-        ' Drops one character at a time until the text fits. The cut then moves back to the last
-        ' space so words stay whole. A run with no space is split at the width instead.
-        Do While vTextWidth > vMaxWidth
+        ' Drops one character at a time until the text fits, keeping at least one. The cut then
+        ' moves back to the last space so words stay whole. A run with no space is split at the
+        ' width instead.
+        Do While vTextWidth > vMaxWidth AndAlso vCurrentText.Length > 1
             vCurrentText = vCurrentText.Remove(vCurrentText.Length - 1, 1).Trim
             vTextSizeInPixels = TextRenderer.MeasureText(vCurrentText, vFont)
             vTextWidth = vTextSizeInPixels.Width
@@ -214,9 +215,9 @@ ByVal vFont As Font, ByVal vMaxWidth As Integer) As String()
         End If
         vLines.Add(vCurrentText)
 
-        ' The remainder is taken from the untrimmed input and wrapped recursively, so the result
+        ' The remainder is taken from the trimmed input and wrapped recursively, so the result
         ' always holds at least one line.
-        Dim vRemainedText As String = vText.Remove(0, vCurrentText.Length).Trim
+        Dim vRemainedText As String = vText.Trim.Remove(0, vCurrentText.Length).Trim
         vLines.AddRange(WordWrap(vRemainedText, vFont, vMaxWidth))
 
         Return vLines.ToArray

@@ -55,6 +55,10 @@ Public Class VzhledTests
                 .CheckBox4.Checked = False
                 Klik(.NastaveníToolStripMenuItem)
                 Assert.Equal(9 * 17.6 * 5 + 40, HlavniOkno.TBitmap.Width, 0)
+                ' A description wider than its module, even letter by letter, still draws.
+                .NumericUpDown7.Value = 10
+                Pridat("X", " WW", 0.5)
+                Klik(.NastaveníToolStripMenuItem)
             End With
         End Sub)
     End Sub
