@@ -5,8 +5,8 @@ Partial Public Class Form2
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' This menu item starts a new board. On Cancel, or when the save dialog is dismissed, nothing
-    ''' is reset and the current board stays.
+    ''' This menu item starts a new board. On Cancel, when the save dialog is dismissed, or when
+    ''' saving fails, nothing is reset and the current board stays.
     ''' </summary>
     Private Sub OtevřítToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles OtevřítToolStripMenuItem.Click
         If Zmeneno = True Then
@@ -16,6 +16,7 @@ Partial Public Class Form2
                 Case MsgBoxResult.Yes
                     If CestaKSouboru <> "" Then
                         UlozeniXML()
+                        If Zmeneno Then Exit Sub
                         CestaKSouboru = ""
                         NazevSouboru = "Bez názvu"
                         Form1.Text = NazevSouboru & " - DBMaker"
@@ -25,6 +26,7 @@ Partial Public Class Form2
                         If SaveFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
                             CestaKSouboru = SaveFileDialog1.FileName
                             UlozeniXML()
+                            If Zmeneno Then Exit Sub
                             CestaKSouboru = ""
                             NazevSouboru = "Bez názvu"
                             Form1.Text = NazevSouboru & " - DBMaker"
@@ -202,10 +204,10 @@ Partial Public Class Form2
 
             XWriter.WriteEndDocument()
             XWriter.Close()
+            Zmeneno = False
         Catch ex As Exception
             MsgBox("Chyba při zápisu do souboru." & Environment.NewLine & ex.Message.ToString, MsgBoxStyle.Exclamation)
         End Try
-        Zmeneno = False
     End Sub
 
     ''' <summary>
@@ -475,12 +477,14 @@ Partial Public Class Form2
                 Case MsgBoxResult.Yes
                     If CestaKSouboru <> "" Then
                         UlozeniXML()
+                        If Zmeneno Then Exit Sub
                         End
                     Else
                         SaveFileDialog1.Filter = "Soubor DBMX|*.dbmx"
                         If SaveFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
                             CestaKSouboru = SaveFileDialog1.FileName
                             UlozeniXML()
+                            If Zmeneno Then Exit Sub
                             End
                         End If
                     End If

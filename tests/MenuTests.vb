@@ -24,7 +24,12 @@ Public Class MenuTests
             Assert.Empty(Popisy)
             Assert.Equal("Bez názvu - DBMaker", HlavniOkno.Text)
             Assert.True(File.Exists(Soubor1))
+            NovaDeska()
             Pridat("PL6-B16/1", "B")
+            ' A save that fails keeps the board.
+            OknoNastaveni.CestaKSouboru = Slozka
+            Klik(OknoNastaveni.OtevřítToolStripMenuItem, Tlacitko("Yes"), Tlacitko("OK"))
+            Assert.Equal({"B"}, Popisy)
             Klik(OknoNastaveni.OtevřítToolStripMenuItem, Tlacitko("No"))
             Assert.Empty(Popisy)
         End Sub)
