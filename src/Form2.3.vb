@@ -330,9 +330,9 @@ ByVal vFont As Font, ByVal vMaxWidth As Integer) As String()
         SaveFileDialog1.DefaultExt = "csv"
         If SaveFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
             Try
-                ' The writer opens in append mode, so exporting into an existing file adds to its
-                ' end. Output is UTF-16 text with tab-separated fields despite the CSV extension.
-                Dim WtStrWr As New IO.StreamWriter(SaveFileDialog1.FileName, True, System.Text.Encoding.Unicode)
+                ' The writer replaces an existing file, whose replacement the dialog confirms.
+                ' Output is UTF-16 text with tab-separated fields despite the CSV extension.
+                Dim WtStrWr As New IO.StreamWriter(SaveFileDialog1.FileName, False, System.Text.Encoding.Unicode)
                 ' Rows and devices are read from index 1. Index 0 of PocetPristroju and Pristroje
                 ' is never exported.
                 For i = 1 To PocetRad
@@ -357,7 +357,7 @@ ByVal vFont As Font, ByVal vMaxWidth As Integer) As String()
         SaveFileDialog1.DefaultExt = "csv"
         If SaveFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
             Try
-                Dim WtStrWr As New IO.StreamWriter(SaveFileDialog1.FileName, True, System.Text.Encoding.Unicode)
+                Dim WtStrWr As New IO.StreamWriter(SaveFileDialog1.FileName, False, System.Text.Encoding.Unicode)
                 For i = 1 To PocetRad
                     For j = 1 To PocetPristroju(i)
                         ' Field 3 is the device type and field 2 its pole count.
@@ -378,7 +378,7 @@ ByVal vFont As Font, ByVal vMaxWidth As Integer) As String()
         SaveFileDialog1.DefaultExt = "csv"
         If SaveFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
             Try
-                Dim WtStrWr As New IO.StreamWriter(SaveFileDialog1.FileName, True, System.Text.Encoding.Unicode)
+                Dim WtStrWr As New IO.StreamWriter(SaveFileDialog1.FileName, False, System.Text.Encoding.Unicode)
                 ' Only this export writes a header line followed by an empty line.
                 WtStrWr.WriteLine("Řada.Přístroj" & Chr(9) & "Typ přístroje (počet pólů)" & Chr(9) & "Popis")
                 WtStrWr.WriteLine()

@@ -130,9 +130,11 @@ Public Class MenuTests
                 Klik(.PopisuToolStripMenuItem1, Soubor(Soubory(0)))
                 Klik(.PristrojuToolStripMenuItem1, Soubor(Soubory(1)))
                 Klik(.CelkovyToolStripMenuItem1, Soubor(Soubory(2)))
+                ' Exporting again replaces the file.
+                Klik(.PopisuToolStripMenuItem1, Soubor(Soubory(0)), Tlacitko("OK"))
             End With
         End Sub)
-        Assert.Equal("1.1" & vbTab & "Sporák", File.ReadAllLines(Soubory(0))(0))
+        Assert.Equal({"1.1" & vbTab & "Sporák", "", ""}, File.ReadAllLines(Soubory(0)))
         Assert.Equal("1.1" & vbTab & "PL6-B16/3 (3-pól)", File.ReadAllLines(Soubory(1))(0))
         Assert.Equal({"Řada.Přístroj" & vbTab & "Typ přístroje (počet pólů)" & vbTab & "Popis", "", "1.1" & vbTab & "PL6-B16/3 (3-pól)" & vbTab & "Sporák"}, File.ReadAllLines(Soubory(2)).Take(3))
     End Sub

@@ -82,11 +82,13 @@ Friend Module Ui
     End Sub
 
     Private Sub Odpovedet(sender As Object, e As EventArgs)
-        For Each f As Form In Application.OpenForms
+        ' The newest window first: a file dialog's overwrite question stands above the dialog.
+        For Each f As Form In Application.OpenForms.Cast(Of Form).Reverse
             If f.Visible AndAlso f.Modal Then
                 If Not Zodpovezene.Contains(f) AndAlso Odpovedi.Count > 0 Then
                     Zodpovezene.Add(f)
-                    Odpovedi.Dequeue()(f)
+                    ' Posted, so that a window the answer opens gets its own answer.
+                    Posel.BeginInvoke(Odpovedi.Dequeue(), f)
                 ElseIf Not Zodpovezene.Contains(f) OrElse Odpovedi.Count = 0 And Now > Otevreno.AddSeconds(3) Then
                     ' A window no answer was meant for, or one left open: close it and fail.
                     Necekane = f.Text & " " & Zprava(f)
