@@ -212,8 +212,8 @@ Partial Public Class Form2
 
     ''' <summary>
     ''' Any missing element or attribute throws, and the catch leaves whatever was read up to that
-    ''' point in place. VyplněniLV runs after the Try, so the list is refilled even when loading
-    ''' fails.
+    ''' point in place but forgets the path, so Save asks where to write. VyplněniLV runs after
+    ''' the Try, so the list is refilled even when loading fails.
     ''' </summary>
     Public Sub Otevreni()
         NazevSouboru = Path.GetFileNameWithoutExtension(CestaKSouboru)
@@ -301,6 +301,7 @@ Partial Public Class Form2
                 xModule = Nothing
             Next
         Catch ex As Exception
+            CestaKSouboru = ""
             MsgBox("Chyba při otevírání souboru " & NazevSouboru.ToString & Environment.NewLine & ex.Message.ToString, MsgBoxStyle.Exclamation)
         End Try
         VyplněniLV()

@@ -459,7 +459,7 @@ ByVal vFont As Font, ByVal vMaxWidth As Integer) As String()
     Private Sub Import()
         NazevSouboru = (System.IO.Path.GetFileNameWithoutExtension(CestaKSouboru))
         Try
-            Dim TxtFile As New IO.StreamReader(CestaKSouboru)
+            Using TxtFile As New IO.StreamReader(CestaKSouboru)
             Dim sSingle As Single
             Dim sFontové, sTučně, sKurzíva, sPodtrženo As String
 
@@ -486,11 +486,10 @@ ByVal vFont As Font, ByVal vMaxWidth As Integer) As String()
             sPodtrženo = TxtFile.ReadLine
 
             FontNadpisu = New Font(sFontové, sSingle, FontStyle.Regular)
-            ' Only one style survives because each true flag replaces the font. Underline beats
-            ' italic, which beats bold.
-            If sTučně = "True" Then FontNadpisu = New Font(sFontové, sSingle, FontStyle.Bold)
-            If sKurzíva = "True" Then FontNadpisu = New Font(sFontové, sSingle, FontStyle.Italic)
-            If sPodtrženo = "True" Then FontNadpisu = New Font(sFontové, sSingle, FontStyle.Underline)
+            ' Each true flag adds its style to the font.
+            If sTučně = "True" Then FontNadpisu = New Font(sFontové, sSingle, FontNadpisu.Style Or FontStyle.Bold)
+            If sKurzíva = "True" Then FontNadpisu = New Font(sFontové, sSingle, FontNadpisu.Style Or FontStyle.Italic)
+            If sPodtrženo = "True" Then FontNadpisu = New Font(sFontové, sSingle, FontNadpisu.Style Or FontStyle.Underline)
 
             'Font doplnkového textu
             sSingle = TxtFile.ReadLine
@@ -500,9 +499,9 @@ ByVal vFont As Font, ByVal vMaxWidth As Integer) As String()
             sPodtrženo = TxtFile.ReadLine
 
             FontDoplnkovyText = New Font(sFontové, sSingle, FontStyle.Regular)
-            If sTučně = "True" Then FontDoplnkovyText = New Font(sFontové, sSingle, FontStyle.Bold)
-            If sKurzíva = "True" Then FontDoplnkovyText = New Font(sFontové, sSingle, FontStyle.Italic)
-            If sPodtrženo = "True" Then FontDoplnkovyText = New Font(sFontové, sSingle, FontStyle.Underline)
+            If sTučně = "True" Then FontDoplnkovyText = New Font(sFontové, sSingle, FontDoplnkovyText.Style Or FontStyle.Bold)
+            If sKurzíva = "True" Then FontDoplnkovyText = New Font(sFontové, sSingle, FontDoplnkovyText.Style Or FontStyle.Italic)
+            If sPodtrženo = "True" Then FontDoplnkovyText = New Font(sFontové, sSingle, FontDoplnkovyText.Style Or FontStyle.Underline)
 
             'Font do modulu
             sSingle = TxtFile.ReadLine
@@ -512,9 +511,9 @@ ByVal vFont As Font, ByVal vMaxWidth As Integer) As String()
             sPodtrženo = TxtFile.ReadLine
 
             FontDoModulu = New Font(sFontové, sSingle, FontStyle.Regular)
-            If sTučně = "True" Then FontDoModulu = New Font(sFontové, sSingle, FontStyle.Bold)
-            If sKurzíva = "True" Then FontDoModulu = New Font(sFontové, sSingle, FontStyle.Italic)
-            If sPodtrženo = "True" Then FontDoModulu = New Font(sFontové, sSingle, FontStyle.Underline)
+            If sTučně = "True" Then FontDoModulu = New Font(sFontové, sSingle, FontDoModulu.Style Or FontStyle.Bold)
+            If sKurzíva = "True" Then FontDoModulu = New Font(sFontové, sSingle, FontDoModulu.Style Or FontStyle.Italic)
+            If sPodtrženo = "True" Then FontDoModulu = New Font(sFontové, sSingle, FontDoModulu.Style Or FontStyle.Underline)
 
 
             SirkaModulu = TxtFile.ReadLine
@@ -559,8 +558,10 @@ ByVal vFont As Font, ByVal vMaxWidth As Integer) As String()
             ' Zmeneno.
             NumericUpDown8.Value = VyskaModulu
 
-            TxtFile.Close()
+            End Using
         Catch ex As Exception
+            ' Without the path, Save asks where to write instead of overwriting the file.
+            CestaKSouboru = ""
             MsgBox("Chyba při otevírání souboru " & NazevSouboru.ToString & Environment.NewLine & ex.Message.ToString, MsgBoxStyle.Exclamation)
         End Try
         VyplněniLV()
