@@ -284,10 +284,10 @@ Public Class Form1
             If Panel1.Width / PictureBox1.Width > Panel1.Height / PictureBox1.Height Then
                 ' The scale factor comes from the current height, so this must run before the
                 ' height is changed on the next line.
-                PictureBox5.Width = PictureBox5.Width * (Panel1.Height / PictureBox5.Height)
+                PictureBox5.Width = PictureBox5.Width * (Panel1.Height * 0.98 / PictureBox5.Height)
                 PictureBox5.Height = Panel1.Height * 0.98
             Else
-                PictureBox5.Height = PictureBox5.Height * (Panel1.Width / PictureBox5.Width)
+                PictureBox5.Height = PictureBox5.Height * (Panel1.Width * 0.98 / PictureBox5.Width)
                 PictureBox5.Width = Panel1.Width * 0.98
             End If
 

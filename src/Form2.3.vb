@@ -231,6 +231,7 @@ ByVal vFont As Font, ByVal vMaxWidth As Integer) As String()
             ' program. A missing file shows no preview.
             Dim NazevGrafiky As String = System.IO.Path.Combine(My.Application.Info.DirectoryPath, "imgs", GrafikaModulu.ToLower & ".png")
             If System.IO.File.Exists(NazevGrafiky) Then
+                PictureBox1.Image?.Dispose()
                 PictureBox1.Image = Drawing.Bitmap.FromFile(NazevGrafiky)
                 PictureBox1.Visible = True
             End If
@@ -317,7 +318,7 @@ ByVal vFont As Font, ByVal vMaxWidth As Integer) As String()
         SaveFileDialog1.Filter = "Obrázek PNG|*.png"
         SaveFileDialog1.DefaultExt = "png"
         If SaveFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
-            If Not SaveFileDialog1.FileName.EndsWith(".png") Then
+            If Not SaveFileDialog1.FileName.EndsWith(".png", StringComparison.OrdinalIgnoreCase) Then
                 SaveFileDialog1.FileName += ".png"
             End If
             Form1.PictureBox5.Image.Save(SaveFileDialog1.FileName)
