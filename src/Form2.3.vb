@@ -726,10 +726,7 @@ ByVal vFont As Font, ByVal vMaxWidth As Integer) As String()
         PocetRad = NumericUpDown1.Value
         NumericUpDown4.Maximum = PocetRad
         VypocetHmotnosti()
-        Zmeneno = True
-        If CheckBox2.Checked Then
-            Timer1.Enabled = True
-        End If
+        NumericUpDown5_Click(sender, e)
     End Sub
 
     Private Sub NumericUpDown4_ValueChanged(sender As Object, e As EventArgs) Handles NumericUpDown4.ValueChanged
