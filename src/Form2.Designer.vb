@@ -9,8 +9,8 @@ Partial Class Form2
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
         Me.MenuStrip1 = New System.Windows.Forms.MenuStrip()
-        Me.SkrýtOknoToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.OtevřítToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.SouborToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.NovýToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.OtevřítToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripMenuItem8 = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripMenuItem1 = New System.Windows.Forms.ToolStripSeparator()
@@ -26,7 +26,7 @@ Partial Class Form2
         Me.ToolStripMenuItem3 = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripMenuItem2 = New System.Windows.Forms.ToolStripMenuItem()
         Me.KonecToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.NastaveníToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.PřekreslitToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.HideOknoToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
         Me.NápovědaToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripMenuItem5 = New System.Windows.Forms.ToolStripMenuItem()
@@ -136,21 +136,21 @@ Partial Class Form2
         '
         'MenuStrip1
         '
-        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.SkrýtOknoToolStripMenuItem, Me.NastaveníToolStripMenuItem, Me.HideOknoToolStripMenuItem1, Me.NápovědaToolStripMenuItem})
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.SouborToolStripMenuItem, Me.PřekreslitToolStripMenuItem, Me.HideOknoToolStripMenuItem1, Me.NápovědaToolStripMenuItem})
         Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
         Me.MenuStrip1.Name = "MenuStrip1"
         Me.MenuStrip1.Size = New System.Drawing.Size(470, 24)
         '
-        'SkrýtOknoToolStripMenuItem
+        'SouborToolStripMenuItem
         '
-        Me.SkrýtOknoToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.OtevřítToolStripMenuItem, Me.OtevřítToolStripMenuItem1, Me.ToolStripMenuItem8, Me.ToolStripMenuItem1, Me.UložitToolStripMenuItem1, Me.UložitJakoToolStripMenuItem, Me.ToolStripSeparator2, Me.ToolStripMenuItem6, Me.ToolStripSeparator1, Me.ToolStripMenuItem3, Me.ToolStripMenuItem2, Me.KonecToolStripMenuItem})
-        Me.SkrýtOknoToolStripMenuItem.Name = "SkrýtOknoToolStripMenuItem"
-        Me.SkrýtOknoToolStripMenuItem.Text = "Soubor"
+        Me.SouborToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.NovýToolStripMenuItem, Me.OtevřítToolStripMenuItem1, Me.ToolStripMenuItem8, Me.ToolStripMenuItem1, Me.UložitToolStripMenuItem1, Me.UložitJakoToolStripMenuItem, Me.ToolStripSeparator2, Me.ToolStripMenuItem6, Me.ToolStripSeparator1, Me.ToolStripMenuItem3, Me.ToolStripMenuItem2, Me.KonecToolStripMenuItem})
+        Me.SouborToolStripMenuItem.Name = "SouborToolStripMenuItem"
+        Me.SouborToolStripMenuItem.Text = "Soubor"
         '
-        'OtevřítToolStripMenuItem
+        'NovýToolStripMenuItem
         '
-        Me.OtevřítToolStripMenuItem.Name = "OtevřítToolStripMenuItem"
-        Me.OtevřítToolStripMenuItem.Text = "Nový"
+        Me.NovýToolStripMenuItem.Name = "NovýToolStripMenuItem"
+        Me.NovýToolStripMenuItem.Text = "Nový"
         '
         'OtevřítToolStripMenuItem1
         '
@@ -227,10 +227,10 @@ Partial Class Form2
         Me.KonecToolStripMenuItem.Name = "KonecToolStripMenuItem"
         Me.KonecToolStripMenuItem.Text = "Konec"
         '
-        'NastaveníToolStripMenuItem
+        'PřekreslitToolStripMenuItem
         '
-        Me.NastaveníToolStripMenuItem.Name = "NastaveníToolStripMenuItem"
-        Me.NastaveníToolStripMenuItem.Text = "Překreslit"
+        Me.PřekreslitToolStripMenuItem.Name = "PřekreslitToolStripMenuItem"
+        Me.PřekreslitToolStripMenuItem.Text = "Překreslit"
         '
         'HideOknoToolStripMenuItem1
         '
@@ -935,15 +935,15 @@ Partial Class Form2
     End Sub
 
     Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
-    Friend WithEvents SkrýtOknoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents OtevřítToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SouborToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NovýToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents OtevřítToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents UložitToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents UložitJakoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents KonecToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents NastaveníToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PřekreslitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
     Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
     Friend WithEvents TabPage2 As System.Windows.Forms.TabPage

@@ -8,7 +8,7 @@ Partial Public Class Form2
     ''' This menu item starts a new board. On Cancel, when the save dialog is dismissed, or when
     ''' saving fails, nothing is reset and the current board stays.
     ''' </summary>
-    Private Sub OtevřítToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles OtevřítToolStripMenuItem.Click
+    Private Sub NovýToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles NovýToolStripMenuItem.Click
         If Zmeneno = True Then
             Dim Volba As MsgBoxResult
             Volba = MsgBox("Chcete uložit změny provedené v dokumentu?", MsgBoxStyle.YesNoCancel)
@@ -447,7 +447,7 @@ Partial Public Class Form2
             Kabely(i) = ComboBox2.Items(i)
         Next
         HideOknoToolStripMenuItem1.Image = Form1.ImageList1.Images(0)
-        NastaveníToolStripMenuItem.Image = Form1.ImageList1.Images(3)
+        PřekreslitToolStripMenuItem.Image = Form1.ImageList1.Images(3)
         NápovědaToolStripMenuItem.Image = Form1.ImageList1.Images(4)
         ComboBox3.BackColor = Color.AliceBlue
 
@@ -597,7 +597,7 @@ Partial Public Class Form2
         Me.Visible = False
     End Sub
 
-    Private Sub NastaveníToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles NastaveníToolStripMenuItem.Click
+    Private Sub PřekreslitToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PřekreslitToolStripMenuItem.Click
         Vykresleni()
     End Sub
 

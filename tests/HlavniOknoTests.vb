@@ -81,7 +81,7 @@ Public Class HlavniOknoTests
                 Assert.Equal(Math.Round(.Panel1.Height * 0.98), .PictureBox5.Height, 1)
                 ' The zoom stays when the board is drawn again.
                 Dim Meritko As String = .Label2.Text
-                Klik(OknoNastaveni.NastaveníToolStripMenuItem)
+                Klik(OknoNastaveni.PřekreslitToolStripMenuItem)
                 Assert.Equal(Meritko, .Label2.Text)
             End With
         End Sub)

@@ -18,9 +18,9 @@ Public Class MenuTests
         Spustit(Sub()
             NovaDeska()
             Pridat("PL6-B16/1", "A")
-            Klik(OknoNastaveni.OtevřítToolStripMenuItem, Tlacitko("Cancel"))
+            Klik(OknoNastaveni.NovýToolStripMenuItem, Tlacitko("Cancel"))
             Assert.Equal({"A"}, Popisy)
-            Klik(OknoNastaveni.OtevřítToolStripMenuItem, Tlacitko("Yes"), Soubor(Soubor1))
+            Klik(OknoNastaveni.NovýToolStripMenuItem, Tlacitko("Yes"), Soubor(Soubor1))
             Assert.Empty(Popisy)
             Assert.Equal("Bez názvu - DBMaker", HlavniOkno.Text)
             Assert.True(File.Exists(Soubor1))
@@ -28,9 +28,9 @@ Public Class MenuTests
             Pridat("PL6-B16/1", "B")
             ' A save that fails keeps the board.
             OknoNastaveni.CestaKSouboru = Slozka
-            Klik(OknoNastaveni.OtevřítToolStripMenuItem, Tlacitko("Yes"), Tlacitko("OK"))
+            Klik(OknoNastaveni.NovýToolStripMenuItem, Tlacitko("Yes"), Tlacitko("OK"))
             Assert.Equal({"B"}, Popisy)
-            Klik(OknoNastaveni.OtevřítToolStripMenuItem, Tlacitko("No"))
+            Klik(OknoNastaveni.NovýToolStripMenuItem, Tlacitko("No"))
             Assert.Empty(Popisy)
         End Sub)
     End Sub
@@ -183,7 +183,7 @@ Public Class MenuTests
                 .CheckBox2.Checked = False
                 Pridat("PL6-B16/1", "")
                 Dim Obraz As Image = HlavniOkno.PictureBox5.Image
-                Klik(.NastaveníToolStripMenuItem)
+                Klik(.PřekreslitToolStripMenuItem)
                 Assert.NotSame(Obraz, HlavniOkno.PictureBox5.Image)
                 .CheckBox2.Checked = True
                 Obraz = HlavniOkno.PictureBox5.Image

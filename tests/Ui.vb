@@ -168,7 +168,7 @@ Friend Module Ui
 
     ''' <summary>Starts a new board with Nový, dropping any changes.</summary>
     Sub NovaDeska()
-        Klik(OknoNastaveni.OtevřítToolStripMenuItem, Tlacitko("No"))
+        Klik(OknoNastaveni.NovýToolStripMenuItem, Tlacitko("No"))
         ' A row width once set and then reset to 0 by Nový leaves the row full: widen it as a user would.
         If Not OknoNastaveni.Button1.Enabled Then OknoNastaveni.NumericUpDown6.Value = 64
     End Sub

@@ -43,7 +43,7 @@ Public Class VzhledTests
                 .NumericUpDown5.Value = 100
                 .NumericUpDown6.Value = 12
                 .CheckBox4.Checked = True
-                Klik(.NastaveníToolStripMenuItem)
+                Klik(.PřekreslitToolStripMenuItem)
                 Dim Tabule As Bitmap = HlavniOkno.TBitmap
                 Assert.Equal(12 * 20 * 5 + 40, Tabule.Width)
                 Dim Cara As Color = Tabule.GetPixel(20 + 11 * 20 * 5, Tabule.Height - 20 - 160 * 5 + 10)
@@ -53,12 +53,12 @@ Public Class VzhledTests
                 Klik(.Button9)
                 Assert.Equal({17.6D, 45D, 45D}, {.NumericUpDown7.Value, .NumericUpDown8.Value, .NumericUpDown5.Value})
                 .CheckBox4.Checked = False
-                Klik(.NastaveníToolStripMenuItem)
+                Klik(.PřekreslitToolStripMenuItem)
                 Assert.Equal(9 * 17.6 * 5 + 40, HlavniOkno.TBitmap.Width, 0)
                 ' A description wider than its module, even letter by letter, still draws.
                 .NumericUpDown7.Value = 10
                 Pridat("X", " WW", 0.5)
-                Klik(.NastaveníToolStripMenuItem)
+                Klik(.PřekreslitToolStripMenuItem)
             End With
         End Sub)
     End Sub
