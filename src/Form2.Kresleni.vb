@@ -339,7 +339,7 @@ ByVal vFont As Font, ByVal vMaxWidth As Integer) As String()
                 For i = 1 To PocetRad
                     For j = 1 To PocetPristroju(i)
                         ' Field 5 is the label. For example, row 2 device 3 gives "2.3<Tab>label".
-                        WtStrWr.WriteLine(i.ToString & "." & j.ToString & Chr(9) & Pristroje(i, j, 5))
+                        WtStrWr.WriteLine(i.ToString & "." & j.ToString & vbTab & Pristroje(i, j, 5))
                     Next
                     ' WriteLine of a NewLine emits two line breaks, leaving one empty line between
                     ' rows.
@@ -347,7 +347,7 @@ ByVal vFont As Font, ByVal vMaxWidth As Integer) As String()
                 Next
                 WtStrWr.Close()
             Catch ex As Exception
-                MsgBox("Chyba při zápisu do souboru." & Environment.NewLine & ex.Message.ToString, MsgBoxStyle.Exclamation)
+                MsgBox("Chyba při zápisu do souboru." & Environment.NewLine & ex.Message, MsgBoxStyle.Exclamation)
             End Try
         End If
     End Sub
@@ -362,7 +362,7 @@ ByVal vFont As Font, ByVal vMaxWidth As Integer) As String()
                 For i = 1 To PocetRad
                     For j = 1 To PocetPristroju(i)
                         ' Field 3 is the device type and field 2 its pole count.
-                        WtStrWr.WriteLine(i.ToString & "." & j.ToString & Chr(9) & Pristroje(i, j, 3) & " (" & Pristroje(i, j, 2) & "-pól)")
+                        WtStrWr.WriteLine(i.ToString & "." & j.ToString & vbTab & Pristroje(i, j, 3) & " (" & Pristroje(i, j, 2) & "-pól)")
                     Next
                     WtStrWr.WriteLine(Environment.NewLine)
                 Next
@@ -381,17 +381,17 @@ ByVal vFont As Font, ByVal vMaxWidth As Integer) As String()
             Try
                 Dim WtStrWr As New IO.StreamWriter(SaveFileDialog1.FileName, False, System.Text.Encoding.Unicode)
                 ' Only this export writes a header line followed by an empty line.
-                WtStrWr.WriteLine("Řada.Přístroj" & Chr(9) & "Typ přístroje (počet pólů)" & Chr(9) & "Popis")
+                WtStrWr.WriteLine("Řada.Přístroj" & vbTab & "Typ přístroje (počet pólů)" & vbTab & "Popis")
                 WtStrWr.WriteLine()
                 For i = 1 To PocetRad
                     For j = 1 To PocetPristroju(i)
-                        WtStrWr.WriteLine(i.ToString & "." & j.ToString & Chr(9) & Pristroje(i, j, 3) & " (" & Pristroje(i, j, 2) & "-pól)" & Chr(9) & Pristroje(i, j, 5))
+                        WtStrWr.WriteLine(i.ToString & "." & j.ToString & vbTab & Pristroje(i, j, 3) & " (" & Pristroje(i, j, 2) & "-pól)" & vbTab & Pristroje(i, j, 5))
                     Next
                     WtStrWr.WriteLine(Environment.NewLine)
                 Next
                 WtStrWr.Close()
             Catch ex As Exception
-                MsgBox("Chyba při zápisu do souboru." & Environment.NewLine & ex.Message.ToString, MsgBoxStyle.Exclamation)
+                MsgBox("Chyba při zápisu do souboru." & Environment.NewLine & ex.Message, MsgBoxStyle.Exclamation)
             End Try
         End If
     End Sub
@@ -458,7 +458,7 @@ ByVal vFont As Font, ByVal vMaxWidth As Integer) As String()
     ''' PocetPristroju and Pristroje must already be sized to at least these bounds.
     ''' </summary>
     Private Sub Import()
-        NazevSouboru = (System.IO.Path.GetFileNameWithoutExtension(CestaKSouboru))
+        NazevSouboru = System.IO.Path.GetFileNameWithoutExtension(CestaKSouboru)
         Try
             Using TxtFile As New IO.StreamReader(CestaKSouboru)
             Dim sSingle As Single
@@ -542,8 +542,7 @@ ByVal vFont As Font, ByVal vMaxWidth As Integer) As String()
                 Next
             Next
 
-            Dim int As Integer = TxtFile.ReadLine
-            NumericUpDown6.Value = int
+            NumericUpDown6.Value = CInt(TxtFile.ReadLine)
 
 
             If TxtFile.ReadLine = "1" Then
@@ -563,7 +562,7 @@ ByVal vFont As Font, ByVal vMaxWidth As Integer) As String()
         Catch ex As Exception
             ' Without the path, Save asks where to write instead of overwriting the file.
             CestaKSouboru = ""
-            MsgBox("Chyba při otevírání souboru " & NazevSouboru.ToString & Environment.NewLine & ex.Message.ToString, MsgBoxStyle.Exclamation)
+            MsgBox("Chyba při otevírání souboru " & NazevSouboru & Environment.NewLine & ex.Message, MsgBoxStyle.Exclamation)
         End Try
         VyplněniLV()
     End Sub
@@ -650,10 +649,9 @@ ByVal vFont As Font, ByVal vMaxWidth As Integer) As String()
         Next
 
         ' The displayed copy keeps the zoom it had.
-        Dim Zoom As Single = Form1.Zvetseni
         Form1.PictureBox5.Image = Form1.TBitmap
-        Form1.PictureBox5.Width = Form1.PictureBox1.Width * Zoom
-        Form1.PictureBox5.Height = Form1.PictureBox1.Height * Zoom
+        Form1.PictureBox5.Width = Form1.PictureBox1.Width * Form1.Zvetseni
+        Form1.PictureBox5.Height = Form1.PictureBox1.Height * Form1.Zvetseni
         Form1.VypocetVelikosti()
         VypocetHmotnosti()
     End Sub

@@ -206,7 +206,7 @@ Partial Public Class Form2
             XWriter.Close()
             Zmeneno = False
         Catch ex As Exception
-            MsgBox("Chyba při zápisu do souboru." & Environment.NewLine & ex.Message.ToString, MsgBoxStyle.Exclamation)
+            MsgBox("Chyba při zápisu do souboru." & Environment.NewLine & ex.Message, MsgBoxStyle.Exclamation)
         End Try
     End Sub
 
@@ -246,7 +246,7 @@ Partial Public Class Form2
             If SirkaModulu < 10 Then SirkaModulu = 45
             If SirkaModulu > 250 Then SirkaModulu = 45
             NumericUpDown7.Value = SirkaModulu
-            VyskaModulu = CSng(xNode.SelectSingleNode("moduleheigh").InnerText)
+            VyskaModulu = xNode.SelectSingleNode("moduleheigh").InnerText
             If VyskaModulu <= 10 Then VyskaModulu = 45
             If VyskaModulu > 250 Then VyskaModulu = 45
             NumericUpDown8.Value = VyskaModulu
@@ -259,21 +259,21 @@ Partial Public Class Form2
             ' in the catch below.
             NumericUpDown1.Value = PocetRad
             NumericUpDown6.Value = CInt(xNode.SelectSingleNode("rowwidth").InnerText)
-            FontNadpisu = New Font(xNode.SelectSingleNode("fontname").Attributes("name").Value.ToString, xNode.SelectSingleNode("fontname").Attributes("size").Value.ToString)
+            FontNadpisu = New Font(xNode.SelectSingleNode("fontname").Attributes("name").Value, xNode.SelectSingleNode("fontname").Attributes("size").Value)
             ' Each style line builds on the previous font and replaces its style, so italic alone
             ' would drop bold. With bold=True and italic=True the font goes Bold, then Italic,
             ' then this third line sets Bold Or Italic.
-            If xNode.SelectSingleNode("fontname").Attributes("bold").Value.ToString = "True" Then FontNadpisu = New Font(FontNadpisu, FontStyle.Bold)
-            If xNode.SelectSingleNode("fontname").Attributes("italic").Value.ToString = "True" Then FontNadpisu = New Font(FontNadpisu, FontStyle.Italic)
-            If xNode.SelectSingleNode("fontname").Attributes("italic").Value.ToString = "True" And xNode.SelectSingleNode("fontname").Attributes("bold").Value.ToString = "True" Then FontNadpisu = New Font(FontNadpisu, FontStyle.Bold Or FontStyle.Italic)
-            FontDoplnkovyText = New Font(xNode.SelectSingleNode("fontdescription").Attributes("name").Value.ToString, xNode.SelectSingleNode("fontdescription").Attributes("size").Value.ToString)
-            If xNode.SelectSingleNode("fontdescription").Attributes("bold").Value.ToString = "True" Then FontDoplnkovyText = New Font(FontDoplnkovyText, FontStyle.Bold)
-            If xNode.SelectSingleNode("fontdescription").Attributes("italic").Value.ToString = "True" Then FontDoplnkovyText = New Font(FontDoplnkovyText, FontStyle.Italic)
-            If xNode.SelectSingleNode("fontdescription").Attributes("italic").Value.ToString = "True" And xNode.SelectSingleNode("fontdescription").Attributes("bold").Value.ToString = "True" Then FontDoplnkovyText = New Font(FontDoplnkovyText, FontStyle.Bold Or FontStyle.Italic)
-            FontDoModulu = New Font(xNode.SelectSingleNode("fontmodule").Attributes("name").Value.ToString, xNode.SelectSingleNode("fontmodule").Attributes("size").Value.ToString)
-            If xNode.SelectSingleNode("fontmodule").Attributes("bold").Value.ToString = "True" Then FontDoModulu = New Font(FontDoModulu, FontStyle.Bold)
-            If xNode.SelectSingleNode("fontmodule").Attributes("italic").Value.ToString = "True" Then FontDoModulu = New Font(FontDoModulu, FontStyle.Italic)
-            If xNode.SelectSingleNode("fontmodule").Attributes("italic").Value.ToString = "True" And xNode.SelectSingleNode("fontmodule").Attributes("bold").Value.ToString = "True" Then FontDoModulu = New Font(FontDoModulu, FontStyle.Bold Or FontStyle.Italic)
+            If xNode.SelectSingleNode("fontname").Attributes("bold").Value = "True" Then FontNadpisu = New Font(FontNadpisu, FontStyle.Bold)
+            If xNode.SelectSingleNode("fontname").Attributes("italic").Value = "True" Then FontNadpisu = New Font(FontNadpisu, FontStyle.Italic)
+            If xNode.SelectSingleNode("fontname").Attributes("italic").Value = "True" And xNode.SelectSingleNode("fontname").Attributes("bold").Value = "True" Then FontNadpisu = New Font(FontNadpisu, FontStyle.Bold Or FontStyle.Italic)
+            FontDoplnkovyText = New Font(xNode.SelectSingleNode("fontdescription").Attributes("name").Value, xNode.SelectSingleNode("fontdescription").Attributes("size").Value)
+            If xNode.SelectSingleNode("fontdescription").Attributes("bold").Value = "True" Then FontDoplnkovyText = New Font(FontDoplnkovyText, FontStyle.Bold)
+            If xNode.SelectSingleNode("fontdescription").Attributes("italic").Value = "True" Then FontDoplnkovyText = New Font(FontDoplnkovyText, FontStyle.Italic)
+            If xNode.SelectSingleNode("fontdescription").Attributes("italic").Value = "True" And xNode.SelectSingleNode("fontdescription").Attributes("bold").Value = "True" Then FontDoplnkovyText = New Font(FontDoplnkovyText, FontStyle.Bold Or FontStyle.Italic)
+            FontDoModulu = New Font(xNode.SelectSingleNode("fontmodule").Attributes("name").Value, xNode.SelectSingleNode("fontmodule").Attributes("size").Value)
+            If xNode.SelectSingleNode("fontmodule").Attributes("bold").Value = "True" Then FontDoModulu = New Font(FontDoModulu, FontStyle.Bold)
+            If xNode.SelectSingleNode("fontmodule").Attributes("italic").Value = "True" Then FontDoModulu = New Font(FontDoModulu, FontStyle.Italic)
+            If xNode.SelectSingleNode("fontmodule").Attributes("italic").Value = "True" And xNode.SelectSingleNode("fontmodule").Attributes("bold").Value = "True" Then FontDoModulu = New Font(FontDoModulu, FontStyle.Bold Or FontStyle.Italic)
             xNode = Nothing
 
             Dim xModuleCounter As Integer = 1
@@ -302,7 +302,7 @@ Partial Public Class Form2
             Next
         Catch ex As Exception
             CestaKSouboru = ""
-            MsgBox("Chyba při otevírání souboru " & NazevSouboru.ToString & Environment.NewLine & ex.Message.ToString, MsgBoxStyle.Exclamation)
+            MsgBox("Chyba při otevírání souboru " & NazevSouboru & Environment.NewLine & ex.Message, MsgBoxStyle.Exclamation)
         End Try
         VyplněniLV()
     End Sub
@@ -368,7 +368,7 @@ Partial Public Class Form2
                     Loop
                     Xreading.Close()
                 Catch ex As Exception
-                    MsgBox("Chyba při otevírání souboru modules_" & Environment.NewLine & ex.Message.ToString, MsgBoxStyle.Exclamation)
+                    MsgBox("Chyba při otevírání souboru modules_" & Environment.NewLine & ex.Message, MsgBoxStyle.Exclamation)
                 End Try
             End If
         Next
@@ -420,7 +420,7 @@ Partial Public Class Form2
                     Loop
                     Xreading.Close()
                 Catch ex As Exception
-                    MsgBox("Chyba při otevírání souboru modeules_" & Environment.NewLine & ex.Message.ToString, MsgBoxStyle.Exclamation)
+                    MsgBox("Chyba při otevírání souboru modeules_" & Environment.NewLine & ex.Message, MsgBoxStyle.Exclamation)
                 End Try
             End If
         Next
@@ -435,7 +435,7 @@ Partial Public Class Form2
                     Loop
                     Xreading.Close()
                 Catch ex As Exception
-                    MsgBox("Chyba při otevírání souboru wires_" & Environment.NewLine & ex.Message.ToString, MsgBoxStyle.Exclamation)
+                    MsgBox("Chyba při otevírání souboru wires_" & Environment.NewLine & ex.Message, MsgBoxStyle.Exclamation)
                 End Try
             End If
         Next
