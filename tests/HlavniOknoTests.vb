@@ -1,4 +1,4 @@
-''' <summary>Jobs 1 to 6: the start, a board from the command line, the toolbar and zoom.</summary>
+''' <summary>The main window: the start, a board from the command line, the toolbar and zoom.</summary>
 Public Class HlavniOknoTests
 
     <Fact>

@@ -1,6 +1,6 @@
 Imports System.Xml
 
-''' <summary>Jobs 7 to 19: the settings window's menu.</summary>
+''' <summary>The settings window's menu.</summary>
 Public Class MenuTests
 
     Private Shared Function Cesta(Nazev As String) As String

@@ -1,4 +1,4 @@
-''' <summary>Jobs 20 to 26: rows, the catalogue, adding, changing and moving devices.</summary>
+''' <summary>The devices: rows, the catalogue, adding, changing and moving devices.</summary>
 Public Class PristrojeTests
 
     <Fact>

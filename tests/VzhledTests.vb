@@ -1,6 +1,6 @@
 Imports System.Xml
 
-''' <summary>Jobs 27 to 29: title, text, fonts, module sizes and the kept settings.</summary>
+''' <summary>The look of the board and the settings: title, text, fonts, module sizes and the kept settings.</summary>
 Public Class VzhledTests
 
     <Fact>
