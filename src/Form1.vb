@@ -76,8 +76,7 @@ Public Class Form1
         If My.Application.CommandLineArgs.Count > 0 Then
 
             'otevru predany soubor
-            Form2.CestaKSouboru = My.Application.CommandLineArgs(0)
-            ' This overwrites the value above. Command returns the whole argument string, so a
+            ' Command returns the whole argument string, so a
             ' path containing spaces stays whole once its quotes are removed.
             Form2.CestaKSouboru = Microsoft.VisualBasic.Command.Replace("""", "")
             Form2.Otevreni()
