@@ -461,7 +461,7 @@ ByVal vFont As Font, ByVal vMaxWidth As Integer) As String()
         NazevSouboru = System.IO.Path.GetFileNameWithoutExtension(CestaKSouboru)
         Try
             Using TxtFile As New IO.StreamReader(CestaKSouboru)
-            Dim sSingle As Single
+            Dim sVelikost As Single
             Dim sFontové, sTučně, sKurzíva, sPodtrženo As String
 
 
@@ -480,41 +480,41 @@ ByVal vFont As Font, ByVal vMaxWidth As Integer) As String()
             End If
 
             'Font Nadpisu
-            sSingle = TxtFile.ReadLine
+            sVelikost = TxtFile.ReadLine
             sFontové = TxtFile.ReadLine
             sTučně = TxtFile.ReadLine
             sKurzíva = TxtFile.ReadLine
             sPodtrženo = TxtFile.ReadLine
 
-            FontNadpisu = New Font(sFontové, sSingle, FontStyle.Regular)
+            FontNadpisu = New Font(sFontové, sVelikost, FontStyle.Regular)
             ' Each true flag adds its style to the font.
-            If sTučně = "True" Then FontNadpisu = New Font(sFontové, sSingle, FontNadpisu.Style Or FontStyle.Bold)
-            If sKurzíva = "True" Then FontNadpisu = New Font(sFontové, sSingle, FontNadpisu.Style Or FontStyle.Italic)
-            If sPodtrženo = "True" Then FontNadpisu = New Font(sFontové, sSingle, FontNadpisu.Style Or FontStyle.Underline)
+            If sTučně = "True" Then FontNadpisu = New Font(sFontové, sVelikost, FontNadpisu.Style Or FontStyle.Bold)
+            If sKurzíva = "True" Then FontNadpisu = New Font(sFontové, sVelikost, FontNadpisu.Style Or FontStyle.Italic)
+            If sPodtrženo = "True" Then FontNadpisu = New Font(sFontové, sVelikost, FontNadpisu.Style Or FontStyle.Underline)
 
             'Font doplnkového textu
-            sSingle = TxtFile.ReadLine
+            sVelikost = TxtFile.ReadLine
             sFontové = TxtFile.ReadLine
             sTučně = TxtFile.ReadLine
             sKurzíva = TxtFile.ReadLine
             sPodtrženo = TxtFile.ReadLine
 
-            FontDoplnkovyText = New Font(sFontové, sSingle, FontStyle.Regular)
-            If sTučně = "True" Then FontDoplnkovyText = New Font(sFontové, sSingle, FontDoplnkovyText.Style Or FontStyle.Bold)
-            If sKurzíva = "True" Then FontDoplnkovyText = New Font(sFontové, sSingle, FontDoplnkovyText.Style Or FontStyle.Italic)
-            If sPodtrženo = "True" Then FontDoplnkovyText = New Font(sFontové, sSingle, FontDoplnkovyText.Style Or FontStyle.Underline)
+            FontDoplnkovyText = New Font(sFontové, sVelikost, FontStyle.Regular)
+            If sTučně = "True" Then FontDoplnkovyText = New Font(sFontové, sVelikost, FontDoplnkovyText.Style Or FontStyle.Bold)
+            If sKurzíva = "True" Then FontDoplnkovyText = New Font(sFontové, sVelikost, FontDoplnkovyText.Style Or FontStyle.Italic)
+            If sPodtrženo = "True" Then FontDoplnkovyText = New Font(sFontové, sVelikost, FontDoplnkovyText.Style Or FontStyle.Underline)
 
             'Font do modulu
-            sSingle = TxtFile.ReadLine
+            sVelikost = TxtFile.ReadLine
             sFontové = TxtFile.ReadLine
             sTučně = TxtFile.ReadLine
             sKurzíva = TxtFile.ReadLine
             sPodtrženo = TxtFile.ReadLine
 
-            FontDoModulu = New Font(sFontové, sSingle, FontStyle.Regular)
-            If sTučně = "True" Then FontDoModulu = New Font(sFontové, sSingle, FontDoModulu.Style Or FontStyle.Bold)
-            If sKurzíva = "True" Then FontDoModulu = New Font(sFontové, sSingle, FontDoModulu.Style Or FontStyle.Italic)
-            If sPodtrženo = "True" Then FontDoModulu = New Font(sFontové, sSingle, FontDoModulu.Style Or FontStyle.Underline)
+            FontDoModulu = New Font(sFontové, sVelikost, FontStyle.Regular)
+            If sTučně = "True" Then FontDoModulu = New Font(sFontové, sVelikost, FontDoModulu.Style Or FontStyle.Bold)
+            If sKurzíva = "True" Then FontDoModulu = New Font(sFontové, sVelikost, FontDoModulu.Style Or FontStyle.Italic)
+            If sPodtrženo = "True" Then FontDoModulu = New Font(sFontové, sVelikost, FontDoModulu.Style Or FontStyle.Underline)
 
 
             SirkaModulu = TxtFile.ReadLine
