@@ -418,11 +418,7 @@ ByVal vFont As Font, ByVal vMaxWidth As Integer) As String()
             ListView1.Items.RemoveAt(Polozka.Index + 2)
 
             Polozka.Selected = True
-            UlozitDoPameti()
-
-            If CheckBox2.Checked = True Then
-                Timer1.Enabled = True
-            End If
+            UlozeniZmenyRady()
         End If
     End Sub
 
@@ -441,12 +437,7 @@ ByVal vFont As Font, ByVal vMaxWidth As Integer) As String()
             ListView1.Items.RemoveAt(Polozka.Index - 2)
 
             Polozka.Selected = True
-            UlozitDoPameti()
-
-
-            If CheckBox2.Checked = True Then
-                Timer1.Enabled = True
-            End If
+            UlozeniZmenyRady()
         End If
     End Sub
 
